@@ -456,5 +456,159 @@ Partial Public Class WindowsSystemCleanup
         End If
     End Function
 
+#Region "Run Cleanup"
+
+    ''' <summary>
+    ''' The row that runs, or ran last, in the BackgroundWorker: 0 before a run's first row.
+    ''' </summary>
+    Private CurrentCleanup As Integer
+
+    Private Sub btnRunCleanup_Click(sender As Object, e As EventArgs) Handles btnRunCleanup.Click
+        If Not PanelSelections.Controls.OfType(Of CheckBox)().Any(Function(chk) chk.Checked) Then
+            MessageBox.Show("Please select at least one cleanup to run.", "Windows System Cleanup", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+
+        blnRunning = True
+        EnableSelection(False)
+        ' Rows left green or red by an earlier run show as pending again.
+        GetStartedInterface()
+        StartFreeSpace = C_Free_Space()
+        lblStartFreeSpace.Text = "Start Free Space: " + FormatFreeSpace(StartFreeSpace)
+        CurrentCleanup = 0
+        lblMessageStatus = 2
+        Timer.Start()
+        TimerMessage.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Once the BackgroundWorker is free, starts the next checked row in it, in row order. When no
+    ''' checked row is left, the run ends.
+    ''' </summary>
+    Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
+        If BackgroundWorker.IsBusy Then Exit Sub
+        Do
+            CurrentCleanup += 1
+            If CurrentCleanup > 14 Then
+                Timer.Stop()
+                EndFreeSpace = C_Free_Space()
+                DifferenceFreeSpace = EndFreeSpace - StartFreeSpace
+                lblEndFreeSpace.Text = "End Free Space: " + FormatFreeSpace(EndFreeSpace)
+                lblDifferenceFreeSpace.Text = "Space Recovered: " + FormatFreeSpace(DifferenceFreeSpace)
+                lblMessageStatus = 3
+                blnRunning = False
+                EnableSelection(True)
+                Exit Sub
+            End If
+        Loop Until CType(PanelSelections.Controls("chkCleanup" & CurrentCleanup), CheckBox).Checked
+
+        BackgroundProcessName = PanelSelections.Controls("lblCleanup" & CurrentCleanup & "_1").Text
+        Select Case CurrentCleanup
+            Case 1
+                BackgroundProcessCommand = "cleanmgr.exe"
+                BackgroundProcessArguments = "/d C: /verylowdisk"
+            Case 2
+                BackgroundProcessCommand = "cmd.exe"
+                BackgroundProcessArguments = "/c del /f /s /q ""%TEMP%\*"""
+            Case 3
+                BackgroundProcessCommand = "cmd.exe"
+                BackgroundProcessArguments = "/c del /f /s /q ""%SystemRoot%\Temp\*"""
+            Case 4
+                BackgroundProcessCommand = "cmd.exe"
+                BackgroundProcessArguments = "/c del /f /s /q ""%SystemRoot%\Prefetch\*"""
+            Case 5
+                BackgroundProcessCommand = "cmd.exe"
+                BackgroundProcessArguments = "/c rd /s /q ""%SystemRoot%\SoftwareDistribution\Download"""
+            Case 6
+                BackgroundProcessCommand = "PowerShell.exe"
+                BackgroundProcessArguments = "-NoProfile -Command Clear-RecycleBin -Force"
+            Case 7
+                BackgroundProcessCommand = "PowerShell.exe"
+                BackgroundProcessArguments = "-NoProfile -Command Delete-DeliveryOptimizationCache -Force"
+            Case 8
+                BackgroundProcessCommand = "ipconfig.exe"
+                BackgroundProcessArguments = "/flushdns"
+            Case 9
+                BackgroundProcessCommand = "DISM.exe"
+                BackgroundProcessArguments = "/Online /Cleanup-Image /StartComponentCleanup"
+            Case 10
+                BackgroundProcessCommand = "DISM.exe"
+                BackgroundProcessArguments = "/Online /Cleanup-Image /StartComponentCleanup /ResetBase"
+            Case 11
+                BackgroundProcessCommand = "DISM.exe"
+                BackgroundProcessArguments = "/Online /Cleanup-Image /RestoreHealth"
+            Case 12
+                BackgroundProcessCommand = "sfc.exe"
+                BackgroundProcessArguments = "/scannow"
+            Case 13
+                BackgroundProcessCommand = "chkdsk.exe"
+                BackgroundProcessArguments = "C: /scan"
+            Case 14
+                BackgroundProcessCommand = "defrag.exe"
+                BackgroundProcessArguments = "C: /O"
+        End Select
+        CType(PanelSelections.Controls("picCleanup" & CurrentCleanup), PictureBox).Image = My.Resources.Resource1.Blue_Dot
+        lblMessageStatus = 1
+        BackgroundWorker.RunWorkerAsync()
+    End Sub
+
+    ''' <summary>
+    ''' Runs on the worker's own thread, so it touches no control: ReturnCodeForBackgroundWorker gets
+    ''' the program's exit code, or the reason it could not start.
+    ''' </summary>
+    Private Sub BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles BackgroundWorker.DoWork
+        Try
+            Dim proc As Process = Process.Start(New ProcessStartInfo With {
+            .FileName = BackgroundProcessCommand,
+            .Arguments = BackgroundProcessArguments,
+            .UseShellExecute = False,
+            .CreateNoWindow = True,
+            .WindowStyle = ProcessWindowStyle.Hidden
+        })
+            proc.WaitForExit()
+            ReturnCodeForBackgroundWorker = proc.ExitCode.ToString()
+        Catch ex As Exception
+            ReturnCodeForBackgroundWorker = ex.Message
+        End Try
+    End Sub
+
+    Private Sub BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles BackgroundWorker.RunWorkerCompleted
+        Dim dot As PictureBox = CType(PanelSelections.Controls("picCleanup" & CurrentCleanup), PictureBox)
+        If ReturnCodeForBackgroundWorker = "0" Then
+            dot.Image = My.Resources.Resource1.Green_Dot
+        Else
+            dot.Image = My.Resources.Resource1.Red_Dot
+        End If
+    End Sub
+
+    Private Sub TimerMessage_Tick(sender As Object, e As EventArgs) Handles TimerMessage.Tick
+        Select Case lblMessageStatus
+            Case 1
+                lblMessage.Text = "Running: " + BackgroundProcessName
+            Case 2
+                lblMessage.Text = "Pending..."
+            Case 3
+                lblMessage.Text = "Cleanup complete"
+            Case Else
+                lblMessage.Text = ""
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' The rows, the three selection buttons and Run Cleanup are disabled while a run goes on.
+    ''' </summary>
+    Private Sub EnableSelection(enabled As Boolean)
+        PanelSelections.Enabled = enabled
+        btnSelectAll.Enabled = enabled
+        btnDeSelectAll.Enabled = enabled
+        btnInvertSelection.Enabled = enabled
+        btnRunCleanup.Enabled = enabled
+    End Sub
+
+    Private Function FormatFreeSpace(bytes As Long) As String
+        Return (bytes / 1073741824).ToString("0.00") + " GB"
+    End Function
+
+#End Region
 
 End Class

@@ -142,4 +142,44 @@ Public Class WindowsSystemCleanupTests
         WaitFor(Function() Logged().Length = 2)
         Assert.Equal({"msinfo32.exe ", "explorer ms-settings:system"}, Logged())
     End Sub
+
+    <Fact>
+    Public Sub RunCleanup_RunsTheCheckedRowsInOrder()
+        Fake("cleanmgr.exe")
+        Fake("ipconfig.exe")
+        Fake("sfc.exe")
+        Main.chkCleanup1.Checked = True
+        Main.chkCleanup8.Checked = True
+        Main.chkCleanup12.Checked = True
+        Main.btnRunCleanup.PerformClick()
+        Assert.False(Main.PanelSelections.Enabled OrElse Main.btnSelectAll.Enabled OrElse Main.btnRunCleanup.Enabled)
+        Assert.Equal("Start Free Space: 0.00 GB", Main.lblStartFreeSpace.Text)
+
+        WaitFor(Function() Main.lblMessage.Text = "Cleanup complete")
+        Assert.Equal({"cleanmgr.exe /d C: /verylowdisk", "ipconfig.exe /flushdns", "sfc.exe /scannow"}, Logged())
+        Assert.Equal("G------G---G--", Dots())
+        Assert.False(Main.blnRunning)
+        Assert.True(Main.PanelSelections.Enabled AndAlso Main.btnInvertSelection.Enabled AndAlso Main.btnRunCleanup.Enabled)
+        Assert.Equal("Space Recovered: 0.00 GB", Main.lblDifferenceFreeSpace.Text)
+    End Sub
+
+    <Fact>
+    Public Sub RunCleanup_AProgramThatFails_LeavesItsRowRedAndGoesOn()
+        Fake("ipconfig.exe", exitCode:=3)
+        Fake("sfc.exe")
+        Main.chkCleanup8.Checked = True
+        Main.chkCleanup12.Checked = True
+        Main.btnRunCleanup.PerformClick()
+        WaitFor(Function() Not Main.blnRunning)
+        Assert.Equal({"ipconfig.exe /flushdns", "sfc.exe /scannow"}, Logged())
+        Assert.Equal("-------R---G--", Dots())
+    End Sub
+
+    <Fact>
+    Public Sub RunCleanup_WithNothingChecked_RunsNothing()
+        Assert.NotNull(Answer(Main.btnRunCleanup, Sub(box) ClickMessageBoxButton(box, "OK")))
+        Assert.False(Main.blnRunning)
+        Assert.True(Main.btnRunCleanup.Enabled)
+        Assert.Equal(0, Main.lblMessageStatus)
+    End Sub
 End Class
