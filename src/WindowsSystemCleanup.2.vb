@@ -10,6 +10,8 @@ Partial Public Class WindowsSystemCleanup
     Private Sub frmSystemCleanup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         GetStartedInterface()
+        pnlRebootPending.Visible = RebootPending()
+        CheckIfUserIsAdmin()
 
         'Display the current version
         lblInstallerVerion.Text = "Copyright © NorleTro 2025 - V" + My.Application.Info.Version.ToString()

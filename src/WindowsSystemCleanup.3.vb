@@ -573,6 +573,8 @@ Partial Public Class WindowsSystemCleanup
     End Sub
 
     Private Sub BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles BackgroundWorker.RunWorkerCompleted
+        ' After Close stopped a run, the window that held the row is gone.
+        If blnShuttingdown Then Exit Sub
         Dim dot As PictureBox = CType(PanelSelections.Controls("picCleanup" & CurrentCleanup), PictureBox)
         If ReturnCodeForBackgroundWorker = "0" Then
             dot.Image = My.Resources.Resource1.Green_Dot
@@ -610,5 +612,20 @@ Partial Public Class WindowsSystemCleanup
     End Function
 
 #End Region
+
+    ''' <summary>
+    ''' Closing the main window ends the program. While a cleanup runs it asks first, and No leaves
+    ''' the run going.
+    ''' </summary>
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        If blnRunning Then
+            If MessageBox.Show("A cleanup is running. Stop it and close?", "Windows System Cleanup", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes Then Exit Sub
+            ForcedShutdownOfApplication = True
+            blnShuttingdown = True
+            Timer.Stop()
+            TimerMessage.Stop()
+        End If
+        Me.Close()
+    End Sub
 
 End Class

@@ -28,9 +28,9 @@ Public Class WindowsSystemCleanupTests
         Main.Dispose()
     End Sub
 
-    Private Shared Sub Fake(name As String, Optional exitCode As Integer = 0, Optional output As String = "")
+    Private Shared Sub Fake(name As String, Optional exitCode As Integer = 0, Optional body As String = "")
         Dim script As String = Path.Combine(Fakes, name)
-        File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$(basename $0) $*"" >> " & Log & vbLf & "echo " & output & vbLf & "exit " & exitCode & vbLf)
+        File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$(basename $0) $*"" >> " & Log & vbLf & body & vbLf & "exit " & exitCode & vbLf)
         Process.Start("chmod", "+x " & script).WaitForExit()
     End Sub
 
@@ -120,7 +120,7 @@ Public Class WindowsSystemCleanupTests
         Assert.IsType(Of frmAbout)(about)
         Assert.Contains(GetType(WindowsSystemCleanup).Assembly.GetName().Version.ToString(), CType(about, frmAbout).lblAbout.Text)
 
-        Fake("dsregcmd", output:="DeviceName : here")
+        Fake("dsregcmd", body:="echo DeviceName : here")
         Dim shownSize As Size
         Dim info = CType(Answer(Main.btnDSRegCmd, Sub(f)
                                                       shownSize = f.Size
@@ -181,5 +181,49 @@ Public Class WindowsSystemCleanupTests
         Assert.False(Main.blnRunning)
         Assert.True(Main.btnRunCleanup.Enabled)
         Assert.Equal(0, Main.lblMessageStatus)
+    End Sub
+
+    <Fact>
+    Public Sub Close_WhenNothingRuns_ClosesTheWindow()
+        Main.btnClose.PerformClick()
+        Assert.True(Main.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub Close_DuringARun_AsksFirst()
+        Fake("defrag.exe", body:="sleep 2")
+        Main.chkCleanup14.Checked = True
+        Main.btnRunCleanup.PerformClick()
+        WaitFor(Function() Main.lblMessage.Text.StartsWith("Running"))
+        Assert.Equal("Running: Optimise Drive", Main.lblMessage.Text)
+        Assert.Equal("-------------B", Dots())
+
+        Assert.NotNull(Answer(Main.btnClose, Sub(box) ClickMessageBoxButton(box, "No")))
+        Assert.True(Main.Visible AndAlso Main.blnRunning AndAlso Main.Timer.Enabled)
+        Assert.False(Main.ForcedShutdownOfApplication)
+
+        Answer(Main.btnClose, Sub(box) ClickMessageBoxButton(box, "Yes"))
+        Assert.True(Main.IsDisposed AndAlso Main.ForcedShutdownOfApplication AndAlso Main.blnShuttingdown)
+        WaitFor(Function() Not Main.BackgroundWorker.IsBusy)
+    End Sub
+
+    <Fact>
+    Public Sub RebootPending_ShowsTheBannerWhileAKeyIsPresent()
+        Assert.False(Main.pnlRebootPending.Visible)
+        Const key As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\WindowsUpdate\Auto Update\RebootRequired"
+        Microsoft.Win32.Registry.LocalMachine.CreateSubKey(key).Close()
+        Try
+            Main.Dispose()
+            Main = My.MyProject.Forms.WindowsSystemCleanup
+            Main.Show()
+            Assert.True(Main.pnlRebootPending.Visible)
+        Finally
+            Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree(key)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RunningAsAdmin_SaysWhetherTheUserIsAnAdministrator()
+        Assert.Equal(If(Environment.UserName = "root", "Is Admin", "Is Not Admin"), Main.lblRunningAsAdmin.Text)
     End Sub
 End Class
