@@ -10,8 +10,8 @@ Partial Public Class WindowsSystemCleanup
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Reports a pending restart when any one of the registry keys below exists. OpenSubKey returns
-    ''' Nothing for a missing key, so only presence is tested and no value inside a key is read.
+    ''' Reports a pending restart when any one of the registry keys or values below exists. OpenSubKey
+    ''' and GetValue return Nothing for a missing key or value, so only presence is tested.
     ''' </summary>
     Private Function RebootPending() As Boolean
 
@@ -21,13 +21,13 @@ Partial Public Class WindowsSystemCleanup
         Dim PACKAGES_REGISTRY_KEY As Object = My.Computer.Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Windows\\CurrentVersion\\Component Based Servicing\\PackagesPending")
         Dim REBOOT_IN_PROGRESS_REGISTRY_KEY As Object = My.Computer.Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Windows\\CurrentVersion\\Component Based Servicing\\RebootInProgress")
         Dim WINDOWS_UPDATE_CBS_REGISTRY_KEY As Object = My.Computer.Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Windows\\CurrentVersion\\Component Based Servicing\\RebootPending")
-        Dim DVD_REBOOT_SIGNAL_REGISTRY_KEY As Object = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\\Microsoft\\Windows\\CurrentVersion\\RunOnce\\DVDRebootSignal")
+        Dim DVD_REBOOT_SIGNAL_REGISTRY_KEY As Object = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\\SOFTWARE\\Microsoft\\Windows\\CurrentVersion\\RunOnce", "DVDRebootSignal", Nothing)
         Dim WINDOWS_UPDATE_REGISTRY_KEY As Object = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\\Microsoft\\Windows\\CurrentVersion\\WindowsUpdate\\Auto Update\\PostRebootReporting")
         Dim WINDOWS_UPDATE_AUTOUPDATE_REGISTRY_KEY As Object = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\\Microsoft\\Windows\\CurrentVersion\\WindowsUpdate\\Auto Update\\RebootRequired")
-        Dim SESSION_MANAGER_REGISTRY_KEY As Object = My.Computer.Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Control\\Session Manager\\PendingFileRenameOperations")
-        Dim SESSION_MANAGER_REGISTRY_KEY_2 As Object = My.Computer.Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Control\\Session Manager\\PendingFileRenameOperations2")
-        Dim NETLOGON_REGISTRY_KEY_AVOIDSPNSET As Object = My.Computer.Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Services\\Netlogon\\AvoidSpnSet")
-        Dim NETLOGON_REGISTRY_KEY_JOINDOMAIN As RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("SYSTEM\\CurrentControlSet\\Services\\Netlogon\\JoinDomain")
+        Dim SESSION_MANAGER_REGISTRY_KEY As Object = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\\SYSTEM\\CurrentControlSet\\Control\\Session Manager", "PendingFileRenameOperations", Nothing)
+        Dim SESSION_MANAGER_REGISTRY_KEY_2 As Object = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\\SYSTEM\\CurrentControlSet\\Control\\Session Manager", "PendingFileRenameOperations2", Nothing)
+        Dim NETLOGON_REGISTRY_KEY_AVOIDSPNSET As Object = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\\SYSTEM\\CurrentControlSet\\Services\\Netlogon", "AvoidSpnSet", Nothing)
+        Dim NETLOGON_REGISTRY_KEY_JOINDOMAIN As Object = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\\SYSTEM\\CurrentControlSet\\Services\\Netlogon", "JoinDomain", Nothing)
 
         ' Each test can only set the flag and never clear it, so the result is an OR of all checks
         ' and their order does not matter.
@@ -43,6 +43,10 @@ Partial Public Class WindowsSystemCleanup
         If NETLOGON_REGISTRY_KEY_AVOIDSPNSET IsNot Nothing Then boolReboot = True
         If NETLOGON_REGISTRY_KEY_JOINDOMAIN IsNot Nothing Then boolReboot = True
 
+        For Each key As RegistryKey In {CBS_REGISTRY_KEY, PACKAGES_REGISTRY_KEY, REBOOT_IN_PROGRESS_REGISTRY_KEY, WINDOWS_UPDATE_CBS_REGISTRY_KEY, WINDOWS_UPDATE_REGISTRY_KEY, WINDOWS_UPDATE_AUTOUPDATE_REGISTRY_KEY}
+            key?.Close()
+        Next
+
         Return boolReboot
 
     End Function
@@ -54,7 +58,7 @@ Partial Public Class WindowsSystemCleanup
             ' if msinfo32 cannot be launched.
             Dim psi As New ProcessStartInfo
             psi.FileName = "msinfo32.exe"
-            psi.WindowStyle = ProcessWindowStyle.Hidden
+            psi.WindowStyle = ProcessWindowStyle.Normal
             Process.Start(psi)
         Catch ex As Exception
         Finally

@@ -208,8 +208,19 @@ Public Class WindowsSystemCleanupTests
     End Sub
 
     <Fact>
-    Public Sub RebootPending_ShowsTheBannerWhileAKeyIsPresent()
+    Public Sub RebootPending_ShowsTheBannerWhileAKeyOrValueIsPresent()
         Assert.False(Main.pnlRebootPending.Visible)
+        Using manager = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Control\Session Manager")
+            manager.SetValue("PendingFileRenameOperations", {"\??\C:\Temp\old.dll", ""})
+            Try
+                Main.Dispose()
+                Main = My.MyProject.Forms.WindowsSystemCleanup
+                Main.Show()
+                Assert.True(Main.pnlRebootPending.Visible)
+            Finally
+                manager.DeleteValue("PendingFileRenameOperations")
+            End Try
+        End Using
         Const key As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\WindowsUpdate\Auto Update\RebootRequired"
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey(key).Close()
         Try
