@@ -100,7 +100,7 @@ Partial Class WindowsSystemCleanup
         btnAbout = New Button()
         Panel3 = New Panel()
         lblMessage = New Label()
-        lblInstallerVerion = New Label()
+        lblVersion = New Label()
         ToolTip = New ToolTip(components)
         Timer = New System.Windows.Forms.Timer(components)
         TimerMessage = New System.Windows.Forms.Timer(components)
@@ -797,11 +797,11 @@ Partial Class WindowsSystemCleanup
         lblMessage.Name = "lblMessage"
         lblMessage.Size = New Size(588, 20)
         ' 
-        ' lblInstallerVerion
+        ' lblVersion
         ' 
-        lblInstallerVerion.Location = New Point(4, 613)
-        lblInstallerVerion.Name = "lblInstallerVerion"
-        lblInstallerVerion.Size = New Size(600, 20)
+        lblVersion.Location = New Point(4, 613)
+        lblVersion.Name = "lblVersion"
+        lblVersion.Size = New Size(600, 20)
         ' 
         ' Timer
         ' 
@@ -835,7 +835,7 @@ Partial Class WindowsSystemCleanup
         Controls.Add(btnDSRegCmd)
         Controls.Add(btnAbout)
         Controls.Add(Panel3)
-        Controls.Add(lblInstallerVerion)
+        Controls.Add(lblVersion)
         Icon = CType(resources.GetObject("$this.Icon"), Icon)
         MaximizeBox = False
         Name = "WindowsSystemCleanup"

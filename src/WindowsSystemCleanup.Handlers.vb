@@ -17,7 +17,7 @@ Partial Public Class WindowsSystemCleanup
 
         Dim boolReboot As Boolean
 
-        Dim CBS_REGISTRY_KEY As Object = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\\Microsoft\\ServerManager\\CurrentRebootAttempts")
+        Dim SERVER_MANAGER_REGISTRY_KEY As Object = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\\Microsoft\\ServerManager\\CurrentRebootAttempts")
         Dim PACKAGES_REGISTRY_KEY As Object = My.Computer.Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Windows\\CurrentVersion\\Component Based Servicing\\PackagesPending")
         Dim REBOOT_IN_PROGRESS_REGISTRY_KEY As Object = My.Computer.Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Windows\\CurrentVersion\\Component Based Servicing\\RebootInProgress")
         Dim WINDOWS_UPDATE_CBS_REGISTRY_KEY As Object = My.Computer.Registry.LocalMachine.OpenSubKey("Software\\Microsoft\\Windows\\CurrentVersion\\Component Based Servicing\\RebootPending")
@@ -31,7 +31,7 @@ Partial Public Class WindowsSystemCleanup
 
         ' Each test can only set the flag and never clear it, so the result is an OR of all checks
         ' and their order does not matter.
-        If CBS_REGISTRY_KEY IsNot Nothing Then boolReboot = True
+        If SERVER_MANAGER_REGISTRY_KEY IsNot Nothing Then boolReboot = True
         If PACKAGES_REGISTRY_KEY IsNot Nothing Then boolReboot = True
         If REBOOT_IN_PROGRESS_REGISTRY_KEY IsNot Nothing Then boolReboot = True
         If WINDOWS_UPDATE_CBS_REGISTRY_KEY IsNot Nothing Then boolReboot = True
@@ -43,7 +43,7 @@ Partial Public Class WindowsSystemCleanup
         If NETLOGON_REGISTRY_KEY_AVOIDSPNSET IsNot Nothing Then boolReboot = True
         If NETLOGON_REGISTRY_KEY_JOINDOMAIN IsNot Nothing Then boolReboot = True
 
-        For Each key As RegistryKey In {CBS_REGISTRY_KEY, PACKAGES_REGISTRY_KEY, REBOOT_IN_PROGRESS_REGISTRY_KEY, WINDOWS_UPDATE_CBS_REGISTRY_KEY, WINDOWS_UPDATE_REGISTRY_KEY, WINDOWS_UPDATE_AUTOUPDATE_REGISTRY_KEY}
+        For Each key As RegistryKey In {SERVER_MANAGER_REGISTRY_KEY, PACKAGES_REGISTRY_KEY, REBOOT_IN_PROGRESS_REGISTRY_KEY, WINDOWS_UPDATE_CBS_REGISTRY_KEY, WINDOWS_UPDATE_REGISTRY_KEY, WINDOWS_UPDATE_AUTOUPDATE_REGISTRY_KEY}
             key?.Close()
         Next
 
@@ -299,16 +299,16 @@ Partial Public Class WindowsSystemCleanup
     ''' Clicking either label of a row toggles that row's checkbox, so the text acts as part of the
     ''' checkbox.
     ''' </summary>
-    Private Sub lblCleanup_CheckedChanged(sender As Object, e As EventArgs) Handles lblCleanup12_2.Click, lblCleanup11_2.Click, lblCleanup10_2.Click, lblCleanup9_2.Click, lblCleanup8_2.Click, lblCleanup7_2.Click, lblCleanup12_1.Click, lblCleanup11_1.Click, lblCleanup10_1.Click, lblCleanup9_1.Click, lblCleanup8_1.Click, lblCleanup7_1.Click, lblCleanup5_2.Click, lblCleanup6_2.Click, lblCleanup3_2.Click, lblCleanup1_2.Click, lblCleanup4_2.Click, lblCleanup2_2.Click, lblCleanup6_1.Click, lblCleanup5_1.Click, lblCleanup4_1.Click, lblCleanup3_1.Click, lblCleanup2_1.Click, lblCleanup1_1.Click, lblCleanup13_2.Click, lblCleanup14_2.Click, lblCleanup14_1.Click, lblCleanup13_1.Click
-        Dim SenderChk As New Label
+    Private Sub lblCleanup_Click(sender As Object, e As EventArgs) Handles lblCleanup12_2.Click, lblCleanup11_2.Click, lblCleanup10_2.Click, lblCleanup9_2.Click, lblCleanup8_2.Click, lblCleanup7_2.Click, lblCleanup12_1.Click, lblCleanup11_1.Click, lblCleanup10_1.Click, lblCleanup9_1.Click, lblCleanup8_1.Click, lblCleanup7_1.Click, lblCleanup5_2.Click, lblCleanup6_2.Click, lblCleanup3_2.Click, lblCleanup1_2.Click, lblCleanup4_2.Click, lblCleanup2_2.Click, lblCleanup6_1.Click, lblCleanup5_1.Click, lblCleanup4_1.Click, lblCleanup3_1.Click, lblCleanup2_1.Click, lblCleanup1_1.Click, lblCleanup13_2.Click, lblCleanup14_2.Click, lblCleanup14_1.Click, lblCleanup13_1.Click
+        Dim SenderLbl As New Label
         Try
             ' A non-Label sender leaves an unnamed Label that matches no case, so the click is
             ' ignored.
-            SenderChk = CType(sender, Label)
+            SenderLbl = CType(sender, Label)
         Catch
 
         End Try
-        Dim LblName As String = SenderChk.Name
+        Dim LblName As String = SenderLbl.Name
 
         Select Case LblName
             Case lblCleanup1_1.Name, lblCleanup1_2.Name
@@ -480,7 +480,7 @@ Partial Public Class WindowsSystemCleanup
         StartFreeSpace = C_Free_Space()
         lblStartFreeSpace.Text = "Start Free Space: " + FormatFreeSpace(StartFreeSpace)
         CurrentCleanup = 0
-        lblMessageStatus = 2
+        MessageStatus = 2
         Timer.Start()
         TimerMessage.Start()
     End Sub
@@ -499,7 +499,7 @@ Partial Public Class WindowsSystemCleanup
                 DifferenceFreeSpace = EndFreeSpace - StartFreeSpace
                 lblEndFreeSpace.Text = "End Free Space: " + FormatFreeSpace(EndFreeSpace)
                 lblDifferenceFreeSpace.Text = "Space Recovered: " + FormatFreeSpace(DifferenceFreeSpace)
-                lblMessageStatus = 3
+                MessageStatus = 3
                 blnRunning = False
                 EnableSelection(True)
                 Exit Sub
@@ -552,7 +552,7 @@ Partial Public Class WindowsSystemCleanup
                 BackgroundProcessArguments = "C: /O"
         End Select
         CType(PanelSelections.Controls("picCleanup" & CurrentCleanup), PictureBox).Image = My.Resources.Resource1.Blue_Dot
-        lblMessageStatus = 1
+        MessageStatus = 1
         BackgroundWorker.RunWorkerAsync()
     End Sub
 
@@ -588,7 +588,7 @@ Partial Public Class WindowsSystemCleanup
     End Sub
 
     Private Sub TimerMessage_Tick(sender As Object, e As EventArgs) Handles TimerMessage.Tick
-        Select Case lblMessageStatus
+        Select Case MessageStatus
             Case 1
                 lblMessage.Text = "Running: " + BackgroundProcessName
             Case 2

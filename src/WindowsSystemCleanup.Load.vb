@@ -7,14 +7,14 @@ Partial Public Class WindowsSystemCleanup
     ''' <summary>
     ''' Runs once, when the form first loads and before it is shown.
     ''' </summary>
-    Private Sub frmSystemCleanup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub WindowsSystemCleanup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         GetStartedInterface()
         pnlRebootPending.Visible = RebootPending()
         CheckIfUserIsAdmin()
 
         'Display the current version
-        lblInstallerVerion.Text = "Copyright © NorleTro 2025 - V" + My.Application.Info.Version.ToString()
+        lblVersion.Text = "Copyright © NorleTro 2025 - V" + My.Application.Info.Version.ToString()
 
         ' The policy has to be set before Thread.CurrentPrincipal is read. Under the default
         ' policy the principal is not a WindowsPrincipal, and the CType below would throw

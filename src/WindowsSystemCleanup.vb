@@ -48,7 +48,7 @@ Partial Public Class WindowsSystemCleanup
     Friend WithEvents picCleanup4 As PictureBox
     Friend WithEvents picCleanup1 As PictureBox
     Friend WithEvents picCleanup2 As PictureBox
-    Friend WithEvents lblInstallerVerion As Label
+    Friend WithEvents lblVersion As Label
     Friend WithEvents lblStartFreeSpace As Label
     Friend WithEvents lblEndFreeSpace As Label
     Friend WithEvents lblDifferenceFreeSpace As Label
@@ -97,7 +97,7 @@ Partial Public Class WindowsSystemCleanup
     Public ForcedShutdownOfApplication As Boolean
     Public blnRunning As Boolean
     Public blnShuttingdown As Boolean
-    Public lblMessageStatus As Integer = 0 '0 is null 1 is running 2 is pending 3 is complete
+    Public MessageStatus As Integer = 0 '0 is null 1 is running 2 is pending 3 is complete
     ''' <summary>
     ''' Long holds values above Integer's limit of 2,147,483,647, which a free-space count can pass
     ''' on a normal drive.

@@ -83,7 +83,7 @@ Public Class WindowsSystemCleanupTests
     Public Sub Start_StylesEveryRowAndShowsTheVersion()
         Assert.Equal("--------------", Dots())
         Assert.All(Main.PanelSelections.Controls.OfType(Of Label)(), Sub(l) Assert.Equal(Color.White, l.ForeColor))
-        Assert.EndsWith("V" & GetType(WindowsSystemCleanup).Assembly.GetName().Version.ToString(), Main.lblInstallerVerion.Text)
+        Assert.EndsWith("V" & GetType(WindowsSystemCleanup).Assembly.GetName().Version.ToString(), Main.lblVersion.Text)
     End Sub
 
     <Fact>
@@ -180,7 +180,7 @@ Public Class WindowsSystemCleanupTests
         Assert.NotNull(Answer(Main.btnRunCleanup, Sub(box) ClickMessageBoxButton(box, "OK")))
         Assert.False(Main.blnRunning)
         Assert.True(Main.btnRunCleanup.Enabled)
-        Assert.Equal(0, Main.lblMessageStatus)
+        Assert.Equal(0, Main.MessageStatus)
     End Sub
 
     <Fact>
