@@ -91,7 +91,6 @@ Partial Public Class WindowsSystemCleanup
             ' The text is set before ShowDialog so the modal dialog opens already filled. Any
             ' exception, including one from a missing dsregcmd, skips the dialog entirely.
             frmDSRegCmdInfo.txtDSRegCmdInfo.Text = text
-            Dim exitcode As Integer = proc.ExitCode
             frmDSRegCmdInfo.ShowDialog()
         Catch ex As Exception
         Finally

@@ -16,12 +16,7 @@ Partial Public Class WindowsSystemCleanup
         'Display the current version
         lblVersion.Text = "Copyright © NorleTro 2025 - V" + My.Application.Info.Version.ToString()
 
-        ' The policy has to be set before Thread.CurrentPrincipal is read. Under the default
-        ' policy the principal is not a WindowsPrincipal, and the CType below would throw
-        ' InvalidCastException.
+        ' Under this policy Thread.CurrentPrincipal is a WindowsPrincipal for the current user.
         Thread.GetDomain().SetPrincipalPolicy(PrincipalPolicy.WindowsPrincipal)
-
-        ' CType throws here instead of returning Nothing if the principal is of another type.
-        Dim identity = CType(Thread.CurrentPrincipal, WindowsPrincipal)
     End Sub
 End Class
