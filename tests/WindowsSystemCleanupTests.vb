@@ -28,6 +28,13 @@ Public Class WindowsSystemCleanupTests
         Main.Dispose()
     End Sub
 
+    ''' <summary>Closes the main window and opens it afresh, so that its Load runs again.</summary>
+    Private Sub Reopen()
+        Main.Dispose()
+        Main = My.MyProject.Forms.WindowsSystemCleanup
+        Main.Show()
+    End Sub
+
     Private Shared Sub Fake(name As String, Optional exitCode As Integer = 0, Optional body As String = "")
         Dim script As String = Path.Combine(Fakes, name)
         File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$(basename $0) $*"" >> " & Log & vbLf & body & vbLf & "exit " & exitCode & vbLf)
@@ -213,9 +220,7 @@ Public Class WindowsSystemCleanupTests
         Using manager = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Control\Session Manager")
             manager.SetValue("PendingFileRenameOperations", {"\??\C:\Temp\old.dll", ""})
             Try
-                Main.Dispose()
-                Main = My.MyProject.Forms.WindowsSystemCleanup
-                Main.Show()
+                Reopen()
                 Assert.True(Main.pnlRebootPending.Visible)
             Finally
                 manager.DeleteValue("PendingFileRenameOperations")
@@ -224,9 +229,7 @@ Public Class WindowsSystemCleanupTests
         Const key As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\WindowsUpdate\Auto Update\RebootRequired"
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey(key).Close()
         Try
-            Main.Dispose()
-            Main = My.MyProject.Forms.WindowsSystemCleanup
-            Main.Show()
+            Reopen()
             Assert.True(Main.pnlRebootPending.Visible)
         Finally
             Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree(key)
